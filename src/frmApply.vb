@@ -1,0 +1,3 @@
+Public Class frmApply
+
+End Class
