@@ -491,6 +491,7 @@ Partial Class frmMain
         '
         'Timer1
         '
+        Me.Timer1.Enabled = True
         Me.Timer1.Interval = 50
         '
         'frmMain

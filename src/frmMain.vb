@@ -407,7 +407,19 @@ Public Class frmMain
     End Sub
 
     Private Sub InfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InfoToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.ratetables.example/?page_id=13")
+        OpenUrl("http://www.ratetables.example/?page_id=13")
+    End Sub
+
+    ''' <summary>
+    ''' Opens the address in the user's browser. Where the shell cannot open a URL (Mono), the
+    ''' desktop's xdg-open is asked instead.
+    ''' </summary>
+    Private Sub OpenUrl(ByVal url As String)
+        Try
+            System.Diagnostics.Process.Start(url)
+        Catch ex As System.ComponentModel.Win32Exception
+            System.Diagnostics.Process.Start("xdg-open", url)
+        End Try
     End Sub
 
     Private dtNextClick As Date
@@ -436,7 +448,7 @@ Public Class frmMain
 
                 If Control.MouseButtons = MouseButtons.Left And Me.Visible Then
                     dtNextClick = Date.Now.AddSeconds(3)
-                    System.Diagnostics.Process.Start("http://www.google.com")
+                    OpenUrl("http://www.google.com")
                 End If
 
             End If
