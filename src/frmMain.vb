@@ -228,6 +228,12 @@ Public Class frmMain
 
     Public Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
+            ' Mono's libgdiplus places text in Display units as if they were points, so its text
+            ' misses its cells on a printer page. Points scaled from hundredths of an inch are the
+            ' same size everywhere, and there text and lines agree. Mono keeps one Graphics for all
+            ' pages, so the scale is set, not added to.
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
             Dim iLeftMargin As Int32 = e.MarginBounds.Left
             Dim iTopMargin As Int32 = e.MarginBounds.Top
             Dim bMorePagesToPrint As Boolean = False
@@ -250,7 +256,7 @@ Public Class frmMain
                 iTmpWidth = CType(Math.Floor(GridCol.Width / iTotalWidth * CType(iTotalWidth, Double) * (e.MarginBounds.Width / iTotalWidth)), Int32)
                 ' Only the last column's measured height, plus 11 padding, survives the loop, and
                 ' every header cell uses it.
-                iHeaderHeight = CInt(e.Graphics.MeasureString(GridCol.HeaderText, GridCol.InheritedStyle.Font, iTmpWidth).Height) + 11
+                iHeaderHeight = CInt(e.Graphics.MeasureString(GridCol.HeaderText, GridCol.HeaderCell.InheritedStyle.Font, iTmpWidth).Height) + 11
                 'save all the left boundaries for reference sake because I use them repeatedly for each cell
                 arrColumnLefts(i) = iLeftMargin
                 arrColumnWidths(i) = iTmpWidth
@@ -287,7 +293,7 @@ Public Class frmMain
                     For Each GridCol As DataGridViewColumn In dgPayments.Columns
                         e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight))
                         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight))
-                        e.Graphics.DrawString(GridCol.HeaderText, GridCol.InheritedStyle.Font, New SolidBrush(GridCol.InheritedStyle.ForeColor), New RectangleF(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight), strFormat)
+                        e.Graphics.DrawString(GridCol.HeaderText, GridCol.HeaderCell.InheritedStyle.Font, New SolidBrush(GridCol.HeaderCell.InheritedStyle.ForeColor), New RectangleF(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight), strFormat)
                         iCount += 1
                     Next
                     bNewPage = False
