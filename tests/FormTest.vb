@@ -1,4 +1,5 @@
 Imports System.Globalization
+Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -16,6 +17,11 @@ Public MustInherit Class FormTest
         Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.DefaultThreadCurrentCulture
         form = New frmMain()
         form.Show()
+    End Sub
+
+    ''' <summary>Raises a control's event as Windows Forms does, through its protected On method.</summary>
+    Protected Shared Sub Raise(ByVal target As Control, ByVal onMethod As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {e})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -1,12 +1,5 @@
-Imports System.Reflection
-
 Public Class InputRulesTests
     Inherits FormTest
-
-    ''' <summary>Raises a control's event as Windows Forms does, through its protected On method.</summary>
-    Private Shared Sub Raise(ByVal box As Control, ByVal onMethod As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {e})
-    End Sub
 
     <Theory>
     <InlineData("250000.5", "$250,000.50")>
@@ -34,6 +27,12 @@ Public Class InputRulesTests
         form.txtExtraPayments.Text = typed
         Raise(form.txtExtraPayments, "OnLeave", EventArgs.Empty)
         Assert.Equal(shown, form.txtExtraPayments.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EnterAnywhereOnTheFormCalculates()
+        Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("$477.42", form.txtPayment.Text)
     End Sub
 
     <Fact>
