@@ -24,12 +24,4 @@ Public Class ExportTests
         Assert.Equal("360,$475.83,$477.42,$0.00,$477.42,$475.83,$1.59,$0.00", lines(360))
     End Sub
 
-    <Fact>
-    Public Sub NothingToExportOnAnEmptyGrid()
-        Using watcher As New DialogWatcher(form, "OK")
-            form.ExportToolStripMenuItem.PerformClick()
-            Assert.Equal({"No data"}, watcher.Titles)
-        End Using
-    End Sub
-
 End Class

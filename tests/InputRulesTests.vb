@@ -2,31 +2,18 @@ Public Class InputRulesTests
     Inherits FormTest
 
     <Theory>
-    <InlineData("250000.5", "$250,000.50")>
-    <InlineData("abc", "abc")>
-    Public Sub LeavingTheLoanAmountShowsNumbersAsCurrency(ByVal typed As String, ByVal shown As String)
-        form.txtLoanAmount.Text = typed
-        Raise(form.txtLoanAmount, "OnLeave", EventArgs.Empty)
-        Assert.Equal(shown, form.txtLoanAmount.Text)
-    End Sub
-
-    <Theory>
-    <InlineData("4.5", "4.5 %")>
-    <InlineData("0.045", "4.5 %")>
-    <InlineData("", "")>
-    Public Sub LeavingTheRateShowsItAsAPercentage(ByVal typed As String, ByVal shown As String)
-        form.txtInterest.Text = typed
-        Raise(form.txtInterest, "OnLeave", EventArgs.Empty)
-        Assert.Equal(shown, form.txtInterest.Text)
-    End Sub
-
-    <Theory>
-    <InlineData("25", "$25.00")>
-    <InlineData("", "$0.00")>
-    Public Sub LeavingExtraPaymentsShowsCurrencyAndZeroForNoNumber(ByVal typed As String, ByVal shown As String)
-        form.txtExtraPayments.Text = typed
-        Raise(form.txtExtraPayments, "OnLeave", EventArgs.Empty)
-        Assert.Equal(shown, form.txtExtraPayments.Text)
+    <InlineData("txtLoanAmount", "250000.5", "$250,000.50")>
+    <InlineData("txtLoanAmount", "abc", "abc")>
+    <InlineData("txtInterest", "4.5", "4.5 %")>
+    <InlineData("txtInterest", "0.045", "4.5 %")>
+    <InlineData("txtInterest", "", "")>
+    <InlineData("txtExtraPayments", "25", "$25.00")>
+    <InlineData("txtExtraPayments", "", "$0.00")>
+    Public Sub LeavingAFieldFormatsANumberAndLeavesOtherText(ByVal field As String, ByVal typed As String, ByVal shown As String)
+        Dim box As Control = form.Controls.Find(field, True).Single()
+        box.Text = typed
+        Raise(box, "OnLeave", EventArgs.Empty)
+        Assert.Equal(shown, box.Text)
     End Sub
 
     <Fact>

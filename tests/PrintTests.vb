@@ -25,10 +25,12 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub NothingToPrintOnAnEmptyGrid()
+    Public Sub AnEmptyGridHasNothingToPrintOrExport()
         Using watcher As New DialogWatcher(form, "OK")
             form.PrintToolStripMenuItem.PerformClick()
-            Assert.Equal({"No data"}, watcher.Titles)
+            form.ExportToolStripMenuItem.PerformClick()
+            ' Only the two notes open, neither the print dialog nor the save dialog.
+            Assert.Equal({"No data", "No data"}, watcher.Titles)
         End Using
     End Sub
 
