@@ -228,10 +228,10 @@ Public Class frmMain
 
     Public Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
-            ' Mono's libgdiplus places text in Display units as if they were points, so its text
-            ' misses its cells on a printer page. Points scaled from hundredths of an inch are the
-            ' same size everywhere, and there text and lines agree. Mono keeps one Graphics for all
-            ' pages, so the scale is set, not added to.
+            ' Mono's libgdiplus draws text without the page unit's scale, so in Display units
+            ' (hundredths of an inch) a printer page's text misses its cells. Points, scaled from
+            ' hundredths, are the same size, and there text and lines agree. Mono keeps one
+            ' Graphics for all pages, so the scale is set, not added to.
             e.Graphics.PageUnit = GraphicsUnit.Point
             e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
             Dim iLeftMargin As Int32 = e.MarginBounds.Left
