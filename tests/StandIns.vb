@@ -14,6 +14,10 @@ Public Class StandIns
     Public ReadOnly OpenedLog As String = Path.GetTempFileName()
     Private ReadOnly adServer As Process
 
+    Shared Sub New()
+        Environment.SetEnvironmentVariable("PATH", StubsFolder & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
     Public Sub New()
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
@@ -22,7 +26,6 @@ Public Class StandIns
         adServer = Process.Start(New ProcessStartInfo("python3", String.Format("""{0}"" {1} ""{2}""", Path.Combine(StubsFolder, "adserver.py"), port, AdFile)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         ServerLine()
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & port)
-        Environment.SetEnvironmentVariable("PATH", StubsFolder & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         Environment.SetEnvironmentVariable("XDG_OPEN_LOG", OpenedLog)
     End Sub
 
