@@ -28,13 +28,13 @@ Public Class frmMain
             webProxy.Credentials = CredentialCache.DefaultCredentials
             req.Proxy = webProxy
             req.Method = "GET"
-            ' -1 means no timeout. Because this runs from Load, the form waits for the server's
-            ' reply before it appears.
-            req.Timeout = -1 'never timeout
-            Dim resp As WebResponse = req.GetResponse()
-
-            Dim respStream As New StreamReader(resp.GetResponseStream())
-            Dim nextAd As String = respStream.ReadToEnd
+            ' Because this runs from Load, the form waits for the server's reply before it
+            ' appears, so a server that does not answer is given up on after 5 seconds.
+            req.Timeout = 5000
+            Dim nextAd As String
+            Using resp As WebResponse = req.GetResponse(), respStream As New StreamReader(resp.GetResponseStream())
+                nextAd = respStream.ReadToEnd
+            End Using
             Dim adUri As Uri = Nothing
             ' Only an absolute http or https address is loaded. Empty text or any other scheme
             ' hides the banner.
@@ -45,6 +45,7 @@ Public Class frmMain
                 WebBrowser1.Visible = False
             End If
         Catch ex As Exception
+            WebBrowser1.Visible = False
         End Try
     End Sub
 

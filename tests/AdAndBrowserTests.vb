@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
 
 Public Class AdAndBrowserTests
     Implements IDisposable
@@ -25,6 +27,21 @@ Public Class AdAndBrowserTests
         Using form As frmMain = StartWithAd("ftp://www.ratetables.example/offer")
             Assert.False(form.WebBrowser1.Visible)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnAdServerThatNeverAnswersDoesNotHoldUpTheWindow()
+        Dim silent As New TcpListener(IPAddress.Loopback, 0)
+        silent.Start()
+        Environment.SetEnvironmentVariable("http_proxy", "http://" & silent.LocalEndpoint.ToString())
+        ' Stopping the listener drops the waiting request, so a form that would wait forever fails here.
+        Threading.Tasks.Task.Delay(30000).ContinueWith(Sub(t) silent.Stop())
+        Dim started As Stopwatch = Stopwatch.StartNew()
+        Using form As New frmMain()
+            form.Show()
+            Assert.InRange(started.Elapsed.TotalSeconds, 0, 15)
+        End Using
+        silent.Stop()
     End Sub
 
     <Fact>
