@@ -54,7 +54,7 @@ Public Class frmMain
 
         Try
             ' A text that fails to convert ends the calculation here, before the grid is cleared,
-            ' and no message is shown.
+            ' and the error is shown.
             Dim loanAmount As Double = CDbl(txtLoanAmount.Text)
             Dim endingBalance As Double = loanAmount
             Dim principleAmt, interestAmount, totalInterest As Double
@@ -115,7 +115,7 @@ Public Class frmMain
             txtEarlyPayments.Text = totalEarlyPayments.ToString("C2")
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -145,6 +145,7 @@ Public Class frmMain
             If txtLoanPeriod.Text.ToString = "" Then
                 txtLoanPeriod.Focus()
                 MessageBox.Show("Please specify a length of the loan.", "Specify loan length", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
             End If
 
             CalculateLoan()

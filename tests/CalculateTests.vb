@@ -45,7 +45,7 @@ Public Class CalculateTests
             Assert.Equal({"Specify loan amount", "Specify interest rate"}, watcher.Titles)
             Assert.Equal("", form.txtPayment.Text)
 
-            ' An empty period is asked for, and the calculation that still runs changes nothing.
+            ' An empty period is asked for, and the calculation does not run.
             form.txtInterest.Text = "4"
             form.btnCalculate.PerformClick()
             form.txtLoanPeriod.Text = ""
