@@ -284,18 +284,22 @@ Public Class frmMain
                     Exit While
                 ElseIf bNewPage Then
                     'Draw Header
-                    e.Graphics.DrawString("LoanPayments", New Font(dgPayments.Font, FontStyle.Bold), System.Drawing.Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - e.Graphics.MeasureString("LoanPayments", New Font(dgPayments.Font, FontStyle.Bold), e.MarginBounds.Width).Height - 13)
+                    Using fntBold As New Font(dgPayments.Font, FontStyle.Bold)
+                        e.Graphics.DrawString("LoanPayments", fntBold, System.Drawing.Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - e.Graphics.MeasureString("LoanPayments", fntBold, e.MarginBounds.Width).Height - 13)
 
-                    'draw date
-                    Dim strDate As Date = Date.Today
-                    e.Graphics.DrawString(strDate, New Font(dgPayments.Font, FontStyle.Bold), System.Drawing.Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(strDate, New Font(dgPayments.Font, FontStyle.Bold), e.MarginBounds.Width).Width), e.MarginBounds.Top - e.Graphics.MeasureString("LoanPayments", New Font(New Font(dgPayments.Font, FontStyle.Bold), FontStyle.Bold), e.MarginBounds.Width).Height - 13)
+                        'draw date
+                        Dim strDate As Date = Date.Today
+                        e.Graphics.DrawString(strDate, fntBold, System.Drawing.Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(strDate, fntBold, e.MarginBounds.Width).Width), e.MarginBounds.Top - e.Graphics.MeasureString("LoanPayments", fntBold, e.MarginBounds.Width).Height - 13)
+                    End Using
 
                     'draw columns
                     iTopMargin = e.MarginBounds.Top
                     For Each GridCol As DataGridViewColumn In dgPayments.Columns
-                        e.Graphics.FillRectangle(New SolidBrush(Drawing.Color.LightGray), New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight))
+                        e.Graphics.FillRectangle(Brushes.LightGray, New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight))
                         e.Graphics.DrawRectangle(Pens.Black, New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight))
-                        e.Graphics.DrawString(GridCol.HeaderText, GridCol.HeaderCell.InheritedStyle.Font, New SolidBrush(GridCol.HeaderCell.InheritedStyle.ForeColor), New RectangleF(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight), strFormat)
+                        Using brHeader As New SolidBrush(GridCol.HeaderCell.InheritedStyle.ForeColor)
+                            e.Graphics.DrawString(GridCol.HeaderText, GridCol.HeaderCell.InheritedStyle.Font, brHeader, New RectangleF(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iHeaderHeight), strFormat)
+                        End Using
                         iCount += 1
                     Next
                     bNewPage = False
@@ -305,7 +309,9 @@ Public Class frmMain
                 'Draw Columns Contents                
                 For Each Cel As DataGridViewCell In GridRow.Cells
                     If Cel.Value.ToString <> "" Then
-                        e.Graphics.DrawString(Cel.Value.ToString, Cel.InheritedStyle.Font, New SolidBrush(Cel.InheritedStyle.ForeColor), New RectangleF(arrColumnLefts(iCount), CType(iTopMargin, Double), arrColumnWidths(iCount), CType(iCellHeight, Double)), strFormat)
+                        Using brCell As New SolidBrush(Cel.InheritedStyle.ForeColor)
+                            e.Graphics.DrawString(Cel.Value.ToString, Cel.InheritedStyle.Font, brCell, New RectangleF(arrColumnLefts(iCount), CType(iTopMargin, Double), arrColumnWidths(iCount), CType(iCellHeight, Double)), strFormat)
+                        End Using
                     End If
                     'Drawing Cells Borders 
                     e.Graphics.DrawRectangle(Pens.Black, New Rectangle(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iCellHeight))
@@ -340,33 +346,32 @@ Public Class frmMain
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
                 ' An existing file at the chosen path is overwritten.
-                Dim oDataFile As New StreamWriter(SaveFileDialog1.FileName)
+                Using oDataFile As New StreamWriter(SaveFileDialog1.FileName)
 
-                Dim sRowData As String = ""
+                    Dim sRowData As String = ""
 
-                'output header
-                For Each dcColumn As DataGridViewColumn In dgPayments.Columns
-                    sRowData = sRowData & dcColumn.HeaderText & ","
-                Next
-                ' This drops the trailing comma left by the loop.
-                sRowData = sRowData.Substring(0, sRowData.Length - 1)
-                oDataFile.WriteLine(sRowData)
-
-                'output data
-                For Each drRow As DataGridViewRow In dgPayments.Rows
-                    Dim iColLoop As Integer = 0
-                    sRowData = ""
+                    'output header
                     For Each dcColumn As DataGridViewColumn In dgPayments.Columns
-                        ' Values are "C2" strings with group separators. The commas are removed so
-                        ' they do not split fields, so "$100,000.00" becomes "$100000.00".
-                        sRowData = sRowData & drRow.Cells.Item(iColLoop).Value.ToString.Replace(",", "") & ","
-                        iColLoop += 1
+                        sRowData = sRowData & dcColumn.HeaderText & ","
                     Next
+                    ' This drops the trailing comma left by the loop.
                     sRowData = sRowData.Substring(0, sRowData.Length - 1)
                     oDataFile.WriteLine(sRowData)
-                Next
-                'Cleanup
-                oDataFile.Close()
+
+                    'output data
+                    For Each drRow As DataGridViewRow In dgPayments.Rows
+                        Dim iColLoop As Integer = 0
+                        sRowData = ""
+                        For Each dcColumn As DataGridViewColumn In dgPayments.Columns
+                            ' Values are "C2" strings with group separators. The commas are removed so
+                            ' they do not split fields, so "$100,000.00" becomes "$100000.00".
+                            sRowData = sRowData & drRow.Cells.Item(iColLoop).Value.ToString.Replace(",", "") & ","
+                            iColLoop += 1
+                        Next
+                        sRowData = sRowData.Substring(0, sRowData.Length - 1)
+                        oDataFile.WriteLine(sRowData)
+                    Next
+                End Using
                 MessageBox.Show("File exported!", "Export complete", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 MsgBox("There was an error writing to the file. Perhaps you already have it open." & vbNewLine & ex.Message, MsgBoxStyle.Critical)
@@ -448,13 +453,13 @@ Public Class frmMain
         rcAdSurfaceBottomRight.Y = WebBrowser1.Location.Y + WebBrowser1.Height
 
         ' The mouse position is in screen coordinates, so the banner bounds are shifted by the
-        ' form's location. The leftmost 10 px of the banner do not count.
-        If Control.MousePosition.X > (Me.Location.X + rcAdSurfaceTopLeft.X + 10) And _
-        Control.MousePosition.X < (Me.Location.X + rcAdSurfaceBottomRight.X) Then
-            If Control.MousePosition.Y > (Me.Location.Y + rcAdSurfaceTopLeft.Y) And _
-              Control.MousePosition.Y < (Me.Location.Y + rcAdSurfaceBottomRight.Y) Then
+        ' screen position of the form's client area. The leftmost 10 px of the banner do not count.
+        If Control.MousePosition.X > (Me.PointToScreen(Point.Empty).X + rcAdSurfaceTopLeft.X + 10) And _
+        Control.MousePosition.X < (Me.PointToScreen(Point.Empty).X + rcAdSurfaceBottomRight.X) Then
+            If Control.MousePosition.Y > (Me.PointToScreen(Point.Empty).Y + rcAdSurfaceTopLeft.Y) And _
+              Control.MousePosition.Y < (Me.PointToScreen(Point.Empty).Y + rcAdSurfaceBottomRight.Y) Then
 
-                If Control.MouseButtons = MouseButtons.Left And Me.Visible Then
+                If Control.MouseButtons = MouseButtons.Left And Me.Visible And WebBrowser1.Visible Then
                     dtNextClick = Date.Now.AddSeconds(3)
                     OpenUrl("http://www.google.com")
                 End If

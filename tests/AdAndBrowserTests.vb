@@ -55,8 +55,8 @@ Public Class AdAndBrowserTests
     <Fact>
     Public Sub HoldingTheMouseOnTheBannerOpensItsPageOnce()
         Using form As frmMain = StartWithAd("http://www.ratetables.example/")
-            Dim banner As New Point(form.Location.X + form.WebBrowser1.Left + form.WebBrowser1.Width \ 2, form.Location.Y + form.WebBrowser1.Top + form.WebBrowser1.Height \ 2)
-            Press(New Point(banner.X, form.Location.Y + form.dgPayments.Top + 20))
+            Dim banner As Point = form.PointToScreen(New Point(form.WebBrowser1.Left + form.WebBrowser1.Width \ 2, form.WebBrowser1.Top + form.WebBrowser1.Height \ 2))
+            Press(New Point(banner.X, form.PointToScreen(form.dgPayments.Location).Y + 20))
             Assert.Empty(standIns.Opened(0.5))
             Press(banner)
             Assert.Equal({"http://www.google.com"}, standIns.Opened(1))
