@@ -454,10 +454,11 @@ Public Class frmMain
 
         ' The mouse position is in screen coordinates, so the banner bounds are shifted by the
         ' screen position of the form's client area. The leftmost 10 px of the banner do not count.
-        If Control.MousePosition.X > (Me.PointToScreen(Point.Empty).X + rcAdSurfaceTopLeft.X + 10) And _
-        Control.MousePosition.X < (Me.PointToScreen(Point.Empty).X + rcAdSurfaceBottomRight.X) Then
-            If Control.MousePosition.Y > (Me.PointToScreen(Point.Empty).Y + rcAdSurfaceTopLeft.Y) And _
-              Control.MousePosition.Y < (Me.PointToScreen(Point.Empty).Y + rcAdSurfaceBottomRight.Y) Then
+        Dim ptClientOrigin As Point = Me.PointToScreen(Point.Empty)
+        If Control.MousePosition.X > (ptClientOrigin.X + rcAdSurfaceTopLeft.X + 10) And _
+        Control.MousePosition.X < (ptClientOrigin.X + rcAdSurfaceBottomRight.X) Then
+            If Control.MousePosition.Y > (ptClientOrigin.Y + rcAdSurfaceTopLeft.Y) And _
+              Control.MousePosition.Y < (ptClientOrigin.Y + rcAdSurfaceBottomRight.Y) Then
 
                 If Control.MouseButtons = MouseButtons.Left And Me.Visible And WebBrowser1.Visible Then
                     dtNextClick = Date.Now.AddSeconds(3)
