@@ -8,7 +8,7 @@ Public Class AboutTests
         Dim program As Assembly = GetType(frmMain).Assembly
 
         For round As Integer = 1 To 2
-            form.AboutToolStripMenuItem1.PerformClick()
+            form.AboutToolStripMenuItem.PerformClick()
             Dim box As AboutBox1 = Application.OpenForms.OfType(Of AboutBox1)().Single()
             Assert.Same(form, box.Owner)
             Assert.Equal(program.GetCustomAttribute(Of AssemblyProductAttribute)().Product, box.LabelProductName.Text)
