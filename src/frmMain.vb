@@ -57,7 +57,7 @@ Public Class frmMain
             ' and the error is shown.
             Dim loanAmount As Double = CDbl(txtLoanAmount.Text)
             Dim endingBalance As Double = loanAmount
-            Dim principleAmt, interestAmount, totalInterest As Double
+            Dim principalAmt, interestAmount, totalInterest As Double
             ' The Leave handler adds a " %" suffix, so it is stripped before conversion. For
             ' example, "4.0 %" becomes 0.04 a year and 0.003333 a month.
             Dim interestRate As Double = CDbl(txtInterest.Text.Replace("%", "").Trim) / 100
@@ -86,7 +86,7 @@ Public Class frmMain
                 ' Pmt.
                 interestAmount = IPmt(monthlyInterestRate, 1, numberOfPayments, loanAmount) * -1
                 totalInterest = totalInterest + interestAmount
-                principleAmt = totalPayment - interestAmount
+                principalAmt = totalPayment - interestAmount
                 endingBalance = loanAmount + interestAmount - totalPayment
                 ' Rounding to cents means a leftover balance below half a cent adds no row and no
                 ' payment count.
@@ -98,13 +98,13 @@ Public Class frmMain
                     ' early-payment total.
                     If totalPayment > loanAmount + interestAmount Then
                         totalPayment = loanAmount + interestAmount
-                        principleAmt = loanAmount
+                        principalAmt = loanAmount
                         endingBalance = loanAmount + interestAmount - totalPayment
                     Else
                         ' Only months that pay the full amount add their extra payment here.
                         totalEarlyPayments = totalEarlyPayments + extraPayment
                     End If
-                    dgPayments.Rows.Add(payments, loanAmount.ToString("C2"), regularPayment.ToString("C2"), extraPayment.ToString("C2"), totalPayment.ToString("C2"), principleAmt.ToString("C2"), interestAmount.ToString("C2"), endingBalance.ToString("C2"))
+                    dgPayments.Rows.Add(payments, loanAmount.ToString("C2"), regularPayment.ToString("C2"), extraPayment.ToString("C2"), totalPayment.ToString("C2"), principalAmt.ToString("C2"), interestAmount.ToString("C2"), endingBalance.ToString("C2"))
                 End If
             Loop
 
@@ -125,9 +125,9 @@ Public Class frmMain
     ''' enter the text only through Load and the Leave handlers.
     ''' </summary>
     Private Sub NumericField_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLoanAmount.KeyPress, txtInterest.KeyPress, txtExtraPayments.KeyPress, txtEarlyPayments.KeyPress, txtActualPayments.KeyPress
-        Dim KeyAscii As String = "0123456789." & vbBack & vbBack
+        Dim allowedKeys As String = "0123456789." & vbBack & vbBack
         ' allow digits, the decimal point and the back space key
-        If InStr(KeyAscii, e.KeyChar) Then
+        If InStr(allowedKeys, e.KeyChar) Then
             Exit Sub
         Else
             e.Handled = True
@@ -288,8 +288,8 @@ Public Class frmMain
                         e.Graphics.DrawString("LoanPayments", fntBold, System.Drawing.Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top - e.Graphics.MeasureString("LoanPayments", fntBold, e.MarginBounds.Width).Height - 13)
 
                         'draw date
-                        Dim strDate As Date = Date.Today
-                        e.Graphics.DrawString(strDate, fntBold, System.Drawing.Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(strDate, fntBold, e.MarginBounds.Width).Width), e.MarginBounds.Top - e.Graphics.MeasureString("LoanPayments", fntBold, e.MarginBounds.Width).Height - 13)
+                        Dim dtToday As Date = Date.Today
+                        e.Graphics.DrawString(dtToday, fntBold, System.Drawing.Brushes.Black, e.MarginBounds.Left + (e.MarginBounds.Width - e.Graphics.MeasureString(dtToday, fntBold, e.MarginBounds.Width).Width), e.MarginBounds.Top - e.Graphics.MeasureString("LoanPayments", fntBold, e.MarginBounds.Width).Height - 13)
                     End Using
 
                     'draw columns
@@ -443,22 +443,22 @@ Public Class frmMain
         If Date.Now < dtNextClick Then
             Exit Sub
         End If
-        Dim rcAdSurfaceTopLeft As Point
-        Dim rcAdSurfaceBottomRight As Point
+        Dim ptAdSurfaceTopLeft As Point
+        Dim ptAdSurfaceBottomRight As Point
 
         ' WebBrowser1 has AllowNavigation off, so clicks on the banner are found here by polling
         ' the mouse.
-        rcAdSurfaceTopLeft = WebBrowser1.Location
-        rcAdSurfaceBottomRight.X = WebBrowser1.Location.X + WebBrowser1.Width
-        rcAdSurfaceBottomRight.Y = WebBrowser1.Location.Y + WebBrowser1.Height
+        ptAdSurfaceTopLeft = WebBrowser1.Location
+        ptAdSurfaceBottomRight.X = WebBrowser1.Location.X + WebBrowser1.Width
+        ptAdSurfaceBottomRight.Y = WebBrowser1.Location.Y + WebBrowser1.Height
 
         ' The mouse position is in screen coordinates, so the banner bounds are shifted by the
         ' screen position of the form's client area. The leftmost 10 px of the banner do not count.
         Dim ptClientOrigin As Point = Me.PointToScreen(Point.Empty)
-        If Control.MousePosition.X > (ptClientOrigin.X + rcAdSurfaceTopLeft.X + 10) And _
-        Control.MousePosition.X < (ptClientOrigin.X + rcAdSurfaceBottomRight.X) Then
-            If Control.MousePosition.Y > (ptClientOrigin.Y + rcAdSurfaceTopLeft.Y) And _
-              Control.MousePosition.Y < (ptClientOrigin.Y + rcAdSurfaceBottomRight.Y) Then
+        If Control.MousePosition.X > (ptClientOrigin.X + ptAdSurfaceTopLeft.X + 10) And _
+        Control.MousePosition.X < (ptClientOrigin.X + ptAdSurfaceBottomRight.X) Then
+            If Control.MousePosition.Y > (ptClientOrigin.Y + ptAdSurfaceTopLeft.Y) And _
+              Control.MousePosition.Y < (ptClientOrigin.Y + ptAdSurfaceBottomRight.Y) Then
 
                 If Control.MouseButtons = MouseButtons.Left And Me.Visible And WebBrowser1.Visible Then
                     dtNextClick = Date.Now.AddSeconds(3)
