@@ -125,7 +125,7 @@ Public Class frmMain
     ''' enter the text only through Load and the Leave handlers.
     ''' </summary>
     Private Sub NumericField_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLoanAmount.KeyPress, txtInterest.KeyPress, txtExtraPayments.KeyPress, txtEarlyPayments.KeyPress, txtActualPayments.KeyPress
-        Dim allowedKeys As String = "0123456789." & vbBack & vbBack
+        Dim allowedKeys As String = "0123456789." & vbBack
         ' allow digits, the decimal point and the back space key
         If InStr(allowedKeys, e.KeyChar) Then
             Exit Sub
@@ -135,14 +135,14 @@ Public Class frmMain
     End Sub
 
     Private Sub Calculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalculate.Click
-        If txtLoanAmount.Text.ToString = "" Then
+        If txtLoanAmount.Text = "" Then
             MessageBox.Show("Please specify a loan amount.", "Specify loan amount", MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtLoanAmount.Focus()
-        ElseIf txtInterest.Text.ToString = "" Then
+        ElseIf txtInterest.Text = "" Then
             txtInterest.Focus()
             MessageBox.Show("Please specify an interest rate.", "Specify interest rate", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            If txtLoanPeriod.Text.ToString = "" Then
+            If txtLoanPeriod.Text = "" Then
                 txtLoanPeriod.Focus()
                 MessageBox.Show("Please specify a length of the loan.", "Specify loan length", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
@@ -154,8 +154,7 @@ Public Class frmMain
 
     Private Sub txtLoanAmount_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLoanAmount.Leave
         If IsNumeric(txtLoanAmount.Text) Then
-            Dim dblLA As Double = CDbl(txtLoanAmount.Text)
-            txtLoanAmount.Text = dblLA.ToString("C2")
+            txtLoanAmount.Text = CDbl(txtLoanAmount.Text).ToString("C2")
         End If
     End Sub
 
@@ -247,15 +246,14 @@ Public Class frmMain
                 columnCount += 1
             Next
 
-            ' VB array bounds are upper limits, so these hold columnCount + 1 slots. The values
-            ' are stored as strings and converted back when drawing.
-            Dim arrColumnLefts(columnCount) As String ' holds the Left boundry of the page for each column
-            Dim arrColumnWidths(columnCount) As String 'holds the width of the Of each column
+            ' VB array bounds are upper limits, so these hold columnCount + 1 slots.
+            Dim arrColumnLefts(columnCount) As Int32 ' holds the Left boundry of the page for each column
+            Dim arrColumnWidths(columnCount) As Int32 'holds the width of the Of each column
 
             Dim i As Integer = 0
             For Each GridCol As System.Windows.Forms.DataGridViewColumn In dgPayments.Columns
                 'calculate the percent of page Of this column by its width versus the others
-                iTmpWidth = CType(Math.Floor(GridCol.Width / iTotalWidth * CType(iTotalWidth, Double) * (e.MarginBounds.Width / iTotalWidth)), Int32)
+                iTmpWidth = CType(Math.Floor(GridCol.Width / iTotalWidth * iTotalWidth * (e.MarginBounds.Width / iTotalWidth)), Int32)
                 ' Only the last column's measured height, plus 11 padding, survives the loop, and
                 ' every header cell uses it.
                 iHeaderHeight = CInt(e.Graphics.MeasureString(GridCol.HeaderText, GridCol.HeaderCell.InheritedStyle.Font, iTmpWidth).Height) + 11
@@ -310,7 +308,7 @@ Public Class frmMain
                 For Each Cel As DataGridViewCell In GridRow.Cells
                     If Cel.Value.ToString <> "" Then
                         Using brCell As New SolidBrush(Cel.InheritedStyle.ForeColor)
-                            e.Graphics.DrawString(Cel.Value.ToString, Cel.InheritedStyle.Font, brCell, New RectangleF(arrColumnLefts(iCount), CType(iTopMargin, Double), arrColumnWidths(iCount), CType(iCellHeight, Double)), strFormat)
+                            e.Graphics.DrawString(Cel.Value.ToString, Cel.InheritedStyle.Font, brCell, New RectangleF(arrColumnLefts(iCount), iTopMargin, arrColumnWidths(iCount), iCellHeight), strFormat)
                         End Using
                     End If
                     'Drawing Cells Borders 
