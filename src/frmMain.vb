@@ -203,7 +203,7 @@ Public Class frmMain
     Public bNewPage As Boolean 'Does this page need a new header?
     Public iTotalWidth As Int32 'width of the columns in the page
     Public iHeaderHeight As Int32 'height of the column header
-    Public strFormat As New StringFormat ' Formats the contents of a cell so words warp correctly
+    Public strFormat As New StringFormat ' Formats the contents of a cell so words wrap correctly
   
     ''' <summary>
     ''' The print state lives in form fields because PrintPage is called once per page. Resetting it
@@ -247,12 +247,12 @@ Public Class frmMain
             Next
 
             ' VB array bounds are upper limits, so these hold columnCount + 1 slots.
-            Dim arrColumnLefts(columnCount) As Int32 ' holds the Left boundry of the page for each column
-            Dim arrColumnWidths(columnCount) As Int32 'holds the width of the Of each column
+            Dim arrColumnLefts(columnCount) As Int32 ' holds the left boundary of each column on the page
+            Dim arrColumnWidths(columnCount) As Int32 'holds the width of each column
 
             Dim i As Integer = 0
             For Each GridCol As System.Windows.Forms.DataGridViewColumn In dgPayments.Columns
-                'calculate the percent of page Of this column by its width versus the others
+                'calculate the percent of page of this column by its width versus the others
                 iTmpWidth = CType(Math.Floor(GridCol.Width / iTotalWidth * iTotalWidth * (e.MarginBounds.Width / iTotalWidth)), Int32)
                 ' Only the last column's measured height, plus 11 padding, survives the loop, and
                 ' every header cell uses it.
@@ -265,7 +265,7 @@ Public Class frmMain
             Next
 
             'loop through all the rows in the data set until a row extends
-            'beyond the bottom Of the page
+            'beyond the bottom of the page
             While iRow <= dgPayments.Rows.Count - 1
 
                 Dim GridRow As DataGridViewRow = dgPayments.Rows(iRow)
@@ -274,7 +274,7 @@ Public Class frmMain
 
                 Dim iCount As Integer = 0
 
-                'if Then bottom of cell is close to the bottom of the page
+                'if the bottom of the cell is close to the bottom of the page
                 If iTopMargin + iCellHeight >= e.MarginBounds.Height + e.MarginBounds.Top Then
                     bNewPage = True
                     bFirstPage = False
